@@ -148,6 +148,7 @@ Public Class RIKCompanyInfo
                 End If
                 xStep = 17
                 .otsida_kehtetud_nimed = Me.SearchAlsoDeadCompanies
+                .otsida_kehtetud_nimedSpecified = True
                 xStep = 18
             End With
             xStep = 19
@@ -166,12 +167,17 @@ Public Class RIKCompanyInfo
             xStep = 24
             mBody = stringBuilder.ToString()
             xStep = 25
+            Dim xmlDoc As New Xml.XmlDocument()
+            xmlDoc.LoadXml(mBody)
+            mResponseXML = xmlDoc.DocumentElement
+            xStep = 26
             ' This function never returns False. On failure the message goes to LastError and the
             ' exception is rethrown with its original stack trace.
             Return True
 
 
         Catch e As Exception
+            WriteLog("RIKCompanyInfo failed at step " & xStep & ": " & e.Message)
             xStep = 27
             mErrText = e.Message
             xStep = 28

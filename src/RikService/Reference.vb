@@ -408,7 +408,7 @@ Namespace RikService
         ''' </summary>
         <System.ServiceModel.OperationContractAttribute(Action:="", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(Style:=System.ServiceModel.OperationFormatStyle.Rpc, SupportFaults:=true)>  _
-        Function ettevotja_rekvisiidid(<System.ServiceModel.MessageParameterAttribute(Name:="keha")> ByRef keha1 As Mellaria.SAF.SAFRIKNET.RikService.ettevotja_rekvisiidid_vastus, ByVal keha As Mellaria.SAF.SAFRIKNET.RikService.ettevotja_rekvisiidid_paring) As <System.ServiceModel.MessageParameterAttribute(Name:="paring")> Mellaria.SAF.SAFRIKNET.RikService.ettevotja_rekvisiidid_paring
+        Function ettevotja_rekvisiidid(<System.ServiceModel.MessageParameterAttribute(Name:="keha"), System.Runtime.InteropServices.OutAttribute()> ByRef keha1 As Mellaria.SAF.SAFRIKNET.RikService.ettevotja_rekvisiidid_vastus, ByVal keha As Mellaria.SAF.SAFRIKNET.RikService.ettevotja_rekvisiidid_paring) As <System.ServiceModel.MessageParameterAttribute(Name:="paring")> Mellaria.SAF.SAFRIKNET.RikService.ettevotja_rekvisiidid_paring
     End Interface
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
