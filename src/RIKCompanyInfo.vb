@@ -109,6 +109,7 @@ Public Class RIKCompanyInfo
         Dim xmlSer As System.Xml.Serialization.XmlSerializer
         Dim stringBuilder As System.Text.StringBuilder
         Dim writer As System.Xml.XmlWriter
+        Dim xmlDoc As System.Xml.XmlDocument
         ' These are cleared first so that LastError and ResponseXMLString never hold values from
         ' an earlier call.
         mErrText = ""
@@ -167,12 +168,12 @@ Public Class RIKCompanyInfo
             xStep = 24
             mBody = stringBuilder.ToString()
             xStep = 25
-            Dim xmlDoc As New Xml.XmlDocument()
+            xmlDoc = New System.Xml.XmlDocument()
             xmlDoc.LoadXml(mBody)
             mResponseXML = xmlDoc.DocumentElement
             xStep = 26
-            ' This function never returns False. On failure the message goes to LastError and the
-            ' exception is rethrown with its original stack trace.
+            ' This function never returns False. On failure the message goes to LastError and the log,
+            ' and the exception is rethrown with its original stack trace.
             Return True
 
 

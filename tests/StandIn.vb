@@ -13,7 +13,7 @@ Public Class StandIn
     Public Sub New()
         Port = FreePort()
         Dim script = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/ariregister/start"))
-        mProcess = Process.Start(New ProcessStartInfo("bash", String.Join(" ", script, Port, Username, Password)) With {.UseShellExecute = False})
+        mProcess = Process.Start(New ProcessStartInfo("bash", String.Join(" ", """" & script & """", Port, Username, Password)) With {.UseShellExecute = False})
         Dim deadline = DateTime.Now.AddMinutes(3)
         Do
             Try
@@ -47,9 +47,4 @@ Public Class StandIn
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not mProcess.HasExited Then mProcess.Kill()
     End Sub
-End Class
-
-<CollectionDefinition("stand-in")>
-Public Class StandInCollection
-    Implements ICollectionFixture(Of StandIn)
 End Class
