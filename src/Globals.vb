@@ -24,7 +24,7 @@ Module Globals
         While Right(LogText, 2) = vbCrLf
             LogText = Left(LogText, Len(LogText) - 2)
         End While
-        mStream.WriteLine(Left(My.Application.Info.AssemblyName, 9) & "[" & DateTime.Now.ToString("dd.MM hh:mm:ss") & "]" & LogText)
+        mStream.WriteLine(Left(My.Application.Info.AssemblyName, 9) & "[" & DateTime.Now.ToString("dd.MM HH:mm:ss") & "]" & LogText)
         mStream.Close()
 
     End Sub
