@@ -105,7 +105,6 @@ Public Class RIKCompanyInfo
 
         Dim xStep As Integer = 1
         Dim i_Request As RikService.ettevotja_rekvisiidid_paring
-        Dim i_Response As RikService.ettevotja_rekvisiidid_paring
         Dim xmlSer As System.Xml.Serialization.XmlSerializer
         Dim stringBuilder As System.Text.StringBuilder
         Dim writer As System.Xml.XmlWriter
@@ -157,7 +156,7 @@ Public Class RIKCompanyInfo
             xStep = 20
             ' The reply is kept in mResponse. That object is serialized below and exposed through
             ' Response.
-            i_Response = mClient.ettevotja_rekvisiidid(mResponse, i_Request)
+            mClient.ettevotja_rekvisiidid(mResponse, i_Request)
             xStep = 21
             stringBuilder = New System.Text.StringBuilder()
             writer = System.Xml.XmlWriter.Create(stringBuilder)
