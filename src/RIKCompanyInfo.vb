@@ -117,9 +117,9 @@ Public Class RIKCompanyInfo
         xStep = 3
         Try
             xStep = 4
-             ' Sets the module-wide path that WriteLog reads. Every instance writes the same value
-             ' here.
-             mLogFileName = IO.Path.Combine(GetAppDataFolder(), "Mellaria\SAF\RIK\RIKCompanyInfo.log")
+            ' Sets the module-wide path that WriteLog reads. Every instance writes the same value
+            ' here.
+            mLogFileName = IO.Path.Combine(GetAppDataFolder(), "Mellaria\SAF\RIK\RIKCompanyInfo.log")
             xStep = 5
             If mClient Is Nothing Then
                 xStep = 6
@@ -189,7 +189,7 @@ Public Class RIKCompanyInfo
 
         ' Transport security means the URL must use https. The size limits are raised from the
         ' 65536-byte default so that large result lists are not rejected.
-        Dim binding As BasicHttpBinding = New BasicHttpBinding(System.ServiceModel.BasicHttpSecurityMode.Transport)
+        Dim binding As BasicHttpBinding = New BasicHttpBinding(BasicHttpSecurityMode.Transport)
         binding.Name = "AriregBinding"
         binding.MaxReceivedMessageSize = Integer.MaxValue
         binding.MaxBufferPoolSize = Integer.MaxValue
@@ -200,7 +200,7 @@ Public Class RIKCompanyInfo
         If Password = "" Then Password = "<password>"
         If Username = "" Then Username = "<username>"
         If URL = "" Then URL = "https://ariregxml.rik.ee/"
-        Dim endpoint As System.ServiceModel.EndpointAddress = New EndpointAddress(URL)
+        Dim endpoint As EndpointAddress = New EndpointAddress(URL)
         mClient = New RikService.AriregPortClient(binding, endpoint)
         ' Credentials are set on the client as well as in the body of each request.
         mClient.ClientCredentials.UserName.UserName = Me.Username
