@@ -9,7 +9,7 @@ Module Globals
         ' reaches the caller.
         On Error Resume Next
         Dim p_LogFileName As String
-        Dim mStream As IO.StreamWriter
+        Dim logStream As IO.StreamWriter
 
         ' An empty file name turns logging off.
         If mLogFileName = "" Then Exit Sub
@@ -19,13 +19,13 @@ Module Globals
 
         Err.Clear()
 
-        mStream = New IO.StreamWriter(p_LogFileName, True)
+        logStream = New IO.StreamWriter(p_LogFileName, True)
         ' Trailing CR/LF pairs are stripped so that WriteLine adds the only line break.
         While Right(LogText, 2) = vbCrLf
             LogText = Left(LogText, Len(LogText) - 2)
         End While
-        mStream.WriteLine(Left(My.Application.Info.AssemblyName, 9) & "[" & DateTime.Now.ToString("dd.MM HH:mm:ss") & "]" & LogText)
-        mStream.Close()
+        logStream.WriteLine(Left(My.Application.Info.AssemblyName, 9) & "[" & DateTime.Now.ToString("dd.MM HH:mm:ss") & "]" & LogText)
+        logStream.Close()
 
     End Sub
 
